@@ -1,0 +1,191 @@
+Imports Microsoft.Win32
+Imports SolidWorks.Interop.sldworks
+Public Class BatchChAr
+    Private lastePath As String
+    Private Sub Button4_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button4.Click
+        Dim d As FolderBrowserDialog
+        Do
+            d = New FolderBrowserDialog
+            If d.ShowDialog = Windows.Forms.DialogResult.OK Then
+                TextBox1.Text = d.SelectedPath
+                ' An empty path shows the dialog again. Cancel leaves the text unchanged.
+                If TextBox1.Text <> "" Then Exit Do
+            Else
+                Exit Sub
+            End If
+        Loop
+    End Sub
+
+    Private Sub Button1_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button1.Click
+
+        ListBox1.Items.Clear()
+        Dim fp As String
+        fp = TextBox1.Text & "\"
+        Dim myName As String
+        myName = Dir(fp, vbNormal)   ' 开始检索
+        Do Until myName = ""    ' 空字符串表示文件检索文件结束
+            ' The extension check is case-insensitive and uses the last 7 characters.
+            If LCase(Microsoft.VisualBasic.Right(myName, 7)) = ".sldprt" Or LCase(Microsoft.VisualBasic.Right(myName, 7)) = ".sldasm" Then
+                ListBox1.Items.Add(myName)
+            End If
+            myName = Dir()   ' 返回下一个文件。
+        Loop
+    End Sub
+
+    Private Sub Button5_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button5.Click
+
+        ' Removes from the end so the remaining indexes into SelectedItems stay valid.
+        For i As Integer = ListBox1.SelectedItems.Count - 1 To 0 Step -1
+            ListBox1.Items.Remove(ListBox1.SelectedItems(i))
+        Next
+    End Sub
+
+    Private Sub Button2_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button2.Click
+
+        swApp = New SldWorks
+
+        ' Maximum equals the file count, so the bar is full after the last file.
+        ProgressBar1.Maximum = ListBox1.Items.Count
+        ProgressBar1.Minimum = 0
+        ProgressBar1.Step = 1
+        ProgressBar1.Value = 0
+        Dim v As Integer = 0
+
+        For Each a As Object In ListBox1.Items
+            Dim aa As String
+            aa = TextBox1.Text & "\" & a
+            Dim swDoc As ModelDoc2
+            swDoc = swApp.NewDocument(aa, 12, 0.21, 0.297)
+            swDoc = swApp.ActiveDoc
+            Dim swSelMgr As Object
+            swSelMgr = swDoc.SelectionManager
+
+            swApp.ActiveDoc.ActiveView.FrameState = 1
+
+
+            Dim m As String
+            Dim Custominfovalue As String
+            Dim titlename As String
+            Dim labe As String
+            Dim LB As String
+            Dim Designer As String
+            Custominfovalue = ""   '自定义属性
+            titlename = swApp.ActiveDoc.GetTitle   ' 取图纸标题开始位置
+            labe = swApp.ActiveDoc.GetPathName  '取路径
+            Dim nameList As String() = Split(titlename, " ")
+            ' The title must contain a space: the first word becomes the drawing number and the
+            ' second the name, and a title with no space throws here.
+            LB = nameList(1)  '图名
+            Dim numberList As String() = Split(titlename, " ")
+            Dim number As String = numberList(0)  '图号
+            Dim LB1 As String
+            LB1 = LCase(Microsoft.VisualBasic.Right(labe, 7))
+            ' Assemblies are detected by path extension and get a single space as material.
+            If LB1 = ".sldasm" Then
+                m = " "
+            Else
+                m = swDoc.GetMaterialPropertyName2("Default", Custominfovalue)
+            End If
+            Designer = ""
+            Dim keyPatnsql As String
+            keyPatnsql = "Software\Microsoft\Windows\CurrentVersion\solidworks\"
+            Dim keymy As RegistryKey
+            Dim regkey As RegistryKey
+            keymy = Registry.CurrentUser
+            ' If the registry key or Designer value is missing, the whole batch stops at this
+            ' file. Files before it are already saved.
+            Try
+                regkey = keymy.OpenSubKey(keyPatnsql, True)
+                Designer = regkey.GetValue("Designer")
+            Catch ee As Exception
+                MsgBox("请到属性设置中设置签名， 再执行此操作！")
+                Exit Sub
+            End Try
+            Dim coid As Integer
+            ' The type of the existing 材料 property is reused for every property added below.
+            coid = swDoc.GetCustomInfoType3("", "材料")
+            Dim BR As String
+            BR = swDoc.CustomInfo2("", "品牌")
+            Dim strRet As String
+            Try
+                ' Each chosen property is deleted first, so the add below writes a fresh value.
+                ' Errors from the deletes are ignored.
+                If CheckBox1.Checked = True Then
+                    strRet = swDoc.DeleteCustomInfo2("", "图号")
+                End If
+                If CheckBox2.Checked = True Then
+                    strRet = swDoc.DeleteCustomInfo2("", "名称")
+                End If
+
+                If CheckBox3.Checked = True Then
+                    strRet = swDoc.DeleteCustomInfo2("", "材料")
+                End If
+                If CheckBox4.Checked = True Then
+                    strRet = swDoc.DeleteCustomInfo2("", "设计")
+                End If
+
+                If CheckBox5.Checked = True Then
+                    strRet = swDoc.DeleteCustomInfo2("", "设计日期")
+                End If
+            Catch ex As Exception
+
+            End Try
+
+            If CheckBox1.Checked = True Then
+                ' The drawing number is written only when 品牌 is empty or starts with a space, even
+                ' though it was deleted above.
+                If BR = "" Or Microsoft.VisualBasic.Left(BR, 1) = " " Then
+                    strRet = swDoc.AddCustomInfo3("", "图号", coid, number)
+                End If
+            End If
+
+            If CheckBox2.Checked = True Then
+                strRet = swDoc.AddCustomInfo3("", "名称", coid, LB)
+            End If
+            If CheckBox3.Checked = True Then
+                strRet = swDoc.AddCustomInfo3("", "材料", coid, m)
+            End If
+            If CheckBox4.Checked = True Then
+                strRet = swDoc.AddCustomInfo3("", "设计", coid, Designer)
+            End If
+            If CheckBox5.Checked = True Then
+                strRet = swDoc.AddCustomInfo3("", "设计日期", coid, CType(DateTime.Now, DateTime).ToString("yyyy.MM.dd"))
+            End If
+
+            swDoc.SaveAs2(aa, 0, False, False)
+
+            swApp.CloseDoc(aa)
+            v = v + 1
+            ProgressBar1.Value = v
+
+        Next
+        MsgBox("已处理完成！")
+        ProgressBar1.Value = 0
+
+    End Sub
+
+    Private Sub Button3_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button3.Click
+        On Error Resume Next
+        swApp = Nothing
+        Me.Dispose()
+        Me.Hide()
+
+    End Sub
+
+    Private Sub BatchToPdf_Load(sender As System.Object, e As System.EventArgs) Handles MyBase.Load
+
+
+        ' A missing key or value is ignored and leaves the path box empty.
+        Try
+            Dim key As RegistryKey
+            key = Registry.CurrentUser
+            Dim regkey As RegistryKey
+            Dim keyText As String
+            keyText = "Software\Microsoft\Windows\CurrentVersion\solidworks\"
+            regkey = key.OpenSubKey(keyText, True)
+            TextBox1.Text = regkey.GetValue("path")
+        Catch ex As Exception
+        End Try
+
+    End Sub
+End Class
