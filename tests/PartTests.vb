@@ -1,15 +1,15 @@
 Public Class PartTests
 
-    ' Installs 梦缘工具配置 in a new folder, beside a file named DalteDex.dll where asked, starts it
-    ' there, clicks the button and returns what it printed and showed.
+    ' Installs 梦缘工具配置 in a new folder, with DalteDex.dll where asked, starts it there, clicks the
+    ' button and returns what it printed and showed.
     Private Function Run(button As String, Optional withDalteDex As Boolean = True) As String
         Dim folder As String = Path.Combine(Path.GetTempPath(), Path.GetRandomFileName())
         Directory.CreateDirectory(folder)
         Dim names As New List(Of String) From {GetType(PartDriver).Assembly.Location, GetType(梦缘工具.Form1).Assembly.Location}
+        If withDalteDex Then names.Add(GetType(DalteDex.Tools).Assembly.Location)
         For Each name As String In names
             File.Copy(name, Path.Combine(folder, Path.GetFileName(name)))
         Next
-        If withDalteDex Then File.WriteAllText(Path.Combine(folder, "DalteDex.dll"), "")
         Dim start As New ProcessStartInfo("mono", """" & Path.Combine(folder, Path.GetFileName(names(0))) & """ " & button) With {.UseShellExecute = False, .RedirectStandardOutput = True}
         Using p As Process = Process.Start(start)
             Dim exited As Boolean = p.WaitForExit(60000)
