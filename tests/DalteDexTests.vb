@@ -1,6 +1,3 @@
-Imports DalteDex
-Imports Microsoft.Win32
-
 Public Class DalteDexTests
     Implements IDisposable
 
@@ -66,10 +63,6 @@ Public Class DalteDexTests
         timer.Dispose()
         Assert.Null(failure)
         Return screen
-    End Function
-
-    Private Shared Function Field(f As Form, name As String) As Object
-        Return f.GetType().GetField(name, Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).GetValue(f)
     End Function
 
     Private Shared Function Find(Of T As Control)(screen As Form, name As String) As T

@@ -10,7 +10,7 @@ Module PartDriver
             Sub()
                 For Each f As Form In Application.OpenForms.Cast(Of Form).ToArray()
                     If Not TypeOf f Is 梦缘工具.Form1 Then
-                        Console.WriteLine(f.GetType().GetField("msgbox_text", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).GetValue(f))
+                        Console.WriteLine(Field(f, "msgbox_text"))
                         f.Close()
                         Exit Sub
                     End If
@@ -32,4 +32,9 @@ Module PartDriver
         timer.Start()
         GetType(梦缘工具.Form1).Assembly.EntryPoint.Invoke(Nothing, {New String() {}})
     End Sub
+
+    ' A private field of a Windows Forms dialog, such as the text of a message box.
+    Function Field(f As Form, name As String) As Object
+        Return f.GetType().GetField(name, Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).GetValue(f)
+    End Function
 End Module

@@ -15,6 +15,7 @@ Public Class PartTests
             Dim exited As Boolean = p.WaitForExit(60000)
             If Not exited Then p.Kill()
             Assert.True(exited)
+            Assert.Equal(0, p.ExitCode)
             Dim output As String = p.StandardOutput.ReadToEnd()
             Assert.False(File.Exists(Path.Combine(folder, "temp.bat")))
             Directory.Delete(folder, True)
