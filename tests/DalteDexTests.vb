@@ -133,6 +133,7 @@ Public Class DalteDexTests
     Public Sub ProcessWritesTheTickedProperties()
         File.WriteAllLines(Path.Combine(folder, "P-01 支架.sldprt"), {"Q235", "图号=old"})
         File.WriteAllLines(Path.Combine(folder, "A-02 总成.SLDASM"), {"", "品牌=X", "图号=old"})
+        File.WriteAllLines(Path.Combine(folder, "P-03.sldprt"), {"Q345"})
         Run(Sub(screen)
                 Click(screen, "Button1")
                 For Each box As String In {"CheckBox1", "CheckBox2", "CheckBox4", "CheckBox5"}
@@ -143,7 +144,8 @@ Public Class DalteDexTests
         Dim today As String = "设计日期=" & Date.Now.ToString("yyyy.MM.dd")
         Assert.Equal({"已处理完成！"}, messages)
         Assert.Equal({"Q235", "图号=P-01", "名称=支架", "材料=Q235", "设计=张三", today}.OrderBy(Function(s) s), File.ReadAllLines(Path.Combine(folder, "P-01 支架.sldprt")).OrderBy(Function(s) s))
-        Assert.Equal({"", "品牌=X", "名称=总成", "材料= ", "设计=张三", today}.OrderBy(Function(s) s), File.ReadAllLines(Path.Combine(folder, "A-02 总成.SLDASM")).OrderBy(Function(s) s))
+        Assert.Equal({"", "品牌=X", "图号=old", "名称=总成", "材料= ", "设计=张三", today}.OrderBy(Function(s) s), File.ReadAllLines(Path.Combine(folder, "A-02 总成.SLDASM")).OrderBy(Function(s) s))
+        Assert.Equal({"Q345", "图号=P-03", "名称=", "材料=Q345", "设计=张三", today}.OrderBy(Function(s) s), File.ReadAllLines(Path.Combine(folder, "P-03.sldprt")).OrderBy(Function(s) s))
     End Sub
 
     <Fact>

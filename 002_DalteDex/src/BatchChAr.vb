@@ -55,7 +55,7 @@ Public Class BatchChAr
             Dim aa As String
             aa = TextBox1.Text & "\" & a
             Dim swDoc As ModelDoc2
-            swDoc = swApp.NewDocument(aa, 12, 0.21, 0.297)
+            swDoc = swApp.OpenDoc6(aa, If(LCase(Microsoft.VisualBasic.Right(aa, 7)) = ".sldasm", 2, 1), 1, "", 0, 0)
             swDoc = swApp.ActiveDoc
             Dim swSelMgr As Object
             swSelMgr = swDoc.SelectionManager
@@ -73,9 +73,9 @@ Public Class BatchChAr
             titlename = swApp.ActiveDoc.GetTitle   ' 取图纸标题开始位置
             labe = swApp.ActiveDoc.GetPathName  '取路径
             Dim nameList As String() = Split(titlename, " ")
-            ' The title must contain a space: the first word becomes the drawing number and the
-            ' second the name, and a title with no space throws here.
-            LB = nameList(1)  '图名
+            ' The first word of the title becomes the drawing number and the second the name; a
+            ' title with no space has no name.
+            LB = If(nameList.Length > 1, nameList(1), "")  '图名
             Dim numberList As String() = Split(titlename, " ")
             Dim number As String = numberList(0)  '图号
             Dim LB1 As String
@@ -92,25 +92,30 @@ Public Class BatchChAr
             Dim keymy As RegistryKey
             Dim regkey As RegistryKey
             keymy = Registry.CurrentUser
-            ' If the registry key or Designer value is missing, the whole batch stops at this
-            ' file. Files before it are already saved.
+            ' If the registry key is missing, this file is closed unchanged and the whole batch
+            ' stops. Files before it are already saved.
             Try
                 regkey = keymy.OpenSubKey(keyPatnsql, True)
                 Designer = regkey.GetValue("Designer")
+                regkey.Close()
             Catch ee As Exception
                 MsgBox("请到属性设置中设置签名， 再执行此操作！")
+                swApp.CloseDoc(aa)
                 Exit Sub
             End Try
             Dim coid As Integer
-            ' The type of the existing 材料 property is reused for every property added below.
+            ' The type of the existing 材料 property is reused for every property added below;
+            ' without one they are added as text (30).
             coid = swDoc.GetCustomInfoType3("", "材料")
+            If coid = 0 Then coid = 30
             Dim BR As String
             BR = swDoc.CustomInfo2("", "品牌")
             Dim strRet As String
             Try
-                ' Each chosen property is deleted first, so the add below writes a fresh value.
+                ' Each chosen property is deleted first, so the add below writes a fresh value;
+                ' 图号 only where it is written again below.
                 ' Errors from the deletes are ignored.
-                If CheckBox1.Checked = True Then
+                If CheckBox1.Checked = True And (BR = "" Or Microsoft.VisualBasic.Left(BR, 1) = " ") Then
                     strRet = swDoc.DeleteCustomInfo2("", "图号")
                 End If
                 If CheckBox2.Checked = True Then
@@ -132,8 +137,8 @@ Public Class BatchChAr
             End Try
 
             If CheckBox1.Checked = True Then
-                ' The drawing number is written only when 品牌 is empty or starts with a space, even
-                ' though it was deleted above.
+                ' The drawing number is written only when 品牌 is empty or starts with a space;
+                ' otherwise the existing one stays.
                 If BR = "" Or Microsoft.VisualBasic.Left(BR, 1) = " " Then
                     strRet = swDoc.AddCustomInfo3("", "图号", coid, number)
                 End If
@@ -184,6 +189,7 @@ Public Class BatchChAr
             keyText = "Software\Microsoft\Windows\CurrentVersion\solidworks\"
             regkey = key.OpenSubKey(keyText, True)
             TextBox1.Text = regkey.GetValue("path")
+            regkey.Close()
         Catch ex As Exception
         End Try
 

@@ -45,9 +45,9 @@ Public Class ModelDoc2
         Return properties.Remove(fieldName)
     End Function
 
-    ' Adds the property as text; where the name exists, nothing changes.
+    ' Adds the property as text; where the name exists, or the type is unknown (0), nothing changes.
     Public Function AddCustomInfo3(configuration As String, fieldName As String, fieldType As Integer, fieldValue As String) As Boolean
-        If properties.ContainsKey(fieldName) Then Return False
+        If fieldType = 0 OrElse properties.ContainsKey(fieldName) Then Return False
         properties.Add(fieldName, fieldValue)
         Return True
     End Function

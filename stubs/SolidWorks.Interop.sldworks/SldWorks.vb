@@ -4,9 +4,14 @@ Public Class SldWorks
 
     Public Property ActiveDoc As ModelDoc2
 
-    ' Opens the document at templateName as the active document; the paper is not used.
-    Public Function NewDocument(templateName As String, paperSize As Integer, width As Double, height As Double) As ModelDoc2
-        ActiveDoc = New ModelDoc2(templateName)
+    ' Opens the file as the active document: type 1 for a part, 2 for an assembly. A file of the
+    ' other kind is not opened; errors then tells so.
+    Public Function OpenDoc6(fileName As String, type As Integer, options As Integer, configuration As String, ByRef errors As Integer, ByRef warnings As Integer) As ModelDoc2
+        If type <> If(LCase(IO.Path.GetExtension(fileName)) = ".sldasm", 2, 1) Then
+            errors = 1
+            Return Nothing
+        End If
+        ActiveDoc = New ModelDoc2(fileName)
         Return ActiveDoc
     End Function
 
