@@ -51,11 +51,11 @@ Public Class BatchChAr
         ProgressBar1.Value = 0
         Dim v As Integer = 0
 
-        For Each a As Object In ListBox1.Items
-            Dim aa As String
-            aa = TextBox1.Text & "\" & a
+        For Each fileName As Object In ListBox1.Items
+            Dim filePath As String
+            filePath = TextBox1.Text & "\" & fileName
             Dim swDoc As ModelDoc2
-            swDoc = swApp.OpenDoc6(aa, If(LCase(Microsoft.VisualBasic.Right(aa, 7)) = ".sldasm", 2, 1), 1, "", 0, 0)
+            swDoc = swApp.OpenDoc6(filePath, If(LCase(Microsoft.VisualBasic.Right(filePath, 7)) = ".sldasm", 2, 1), 1, "", 0, 0)
             swDoc = swApp.ActiveDoc
             Dim swSelMgr As Object
             swSelMgr = swDoc.SelectionManager
@@ -63,59 +63,59 @@ Public Class BatchChAr
             swApp.ActiveDoc.ActiveView.FrameState = 1
 
 
-            Dim m As String
-            Dim Custominfovalue As String
+            Dim material As String
+            Dim database As String
             Dim titlename As String
-            Dim labe As String
-            Dim LB As String
+            Dim pathName As String
+            Dim drawingName As String
             Dim Designer As String
-            Custominfovalue = ""   '自定义属性
+            database = ""   '材料库
             titlename = swApp.ActiveDoc.GetTitle   ' 取图纸标题开始位置
-            labe = swApp.ActiveDoc.GetPathName  '取路径
+            pathName = swApp.ActiveDoc.GetPathName  '取路径
             Dim nameList As String() = Split(titlename, " ")
             ' The first word of the title becomes the drawing number and the second the name; a
             ' title with no space has no name.
-            LB = If(nameList.Length > 1, nameList(1), "")  '图名
+            drawingName = If(nameList.Length > 1, nameList(1), "")  '图名
             Dim numberList As String() = Split(titlename, " ")
             Dim number As String = numberList(0)  '图号
-            Dim LB1 As String
-            LB1 = LCase(Microsoft.VisualBasic.Right(labe, 7))
+            Dim extension As String
+            extension = LCase(Microsoft.VisualBasic.Right(pathName, 7))
             ' Assemblies are detected by path extension and get a single space as material.
-            If LB1 = ".sldasm" Then
-                m = " "
+            If extension = ".sldasm" Then
+                material = " "
             Else
-                m = swDoc.GetMaterialPropertyName2("Default", Custominfovalue)
+                material = swDoc.GetMaterialPropertyName2("Default", database)
             End If
             Designer = ""
-            Dim keyPatnsql As String
-            keyPatnsql = "Software\Microsoft\Windows\CurrentVersion\solidworks\"
-            Dim keymy As RegistryKey
+            Dim keyText As String
+            keyText = "Software\Microsoft\Windows\CurrentVersion\solidworks\"
+            Dim key As RegistryKey
             Dim regkey As RegistryKey
-            keymy = Registry.CurrentUser
+            key = Registry.CurrentUser
             ' If the registry key is missing, this file is closed unchanged and the whole batch
             ' stops. Files before it are already saved.
             Try
-                regkey = keymy.OpenSubKey(keyPatnsql, True)
+                regkey = key.OpenSubKey(keyText, True)
                 Designer = regkey.GetValue("Designer")
                 regkey.Close()
             Catch ee As Exception
                 MsgBox("请到属性设置中设置签名， 再执行此操作！")
-                swApp.CloseDoc(aa)
+                swApp.CloseDoc(filePath)
                 Exit Sub
             End Try
-            Dim coid As Integer
+            Dim fieldType As Integer
             ' The type of the existing 材料 property is reused for every property added below;
             ' without one they are added as text (30).
-            coid = swDoc.GetCustomInfoType3("", "材料")
-            If coid = 0 Then coid = 30
-            Dim BR As String
-            BR = swDoc.CustomInfo2("", "品牌")
+            fieldType = swDoc.GetCustomInfoType3("", "材料")
+            If fieldType = 0 Then fieldType = 30
+            Dim brand As String
+            brand = swDoc.CustomInfo2("", "品牌")
             Dim strRet As String
             Try
                 ' Each chosen property is deleted first, so the add below writes a fresh value;
                 ' 图号 only where it is written again below.
                 ' Errors from the deletes are ignored.
-                If CheckBox1.Checked = True And (BR = "" Or Microsoft.VisualBasic.Left(BR, 1) = " ") Then
+                If CheckBox1.Checked = True And (brand = "" Or Microsoft.VisualBasic.Left(brand, 1) = " ") Then
                     strRet = swDoc.DeleteCustomInfo2("", "图号")
                 End If
                 If CheckBox2.Checked = True Then
@@ -139,27 +139,27 @@ Public Class BatchChAr
             If CheckBox1.Checked = True Then
                 ' The drawing number is written only when 品牌 is empty or starts with a space;
                 ' otherwise the existing one stays.
-                If BR = "" Or Microsoft.VisualBasic.Left(BR, 1) = " " Then
-                    strRet = swDoc.AddCustomInfo3("", "图号", coid, number)
+                If brand = "" Or Microsoft.VisualBasic.Left(brand, 1) = " " Then
+                    strRet = swDoc.AddCustomInfo3("", "图号", fieldType, number)
                 End If
             End If
 
             If CheckBox2.Checked = True Then
-                strRet = swDoc.AddCustomInfo3("", "名称", coid, LB)
+                strRet = swDoc.AddCustomInfo3("", "名称", fieldType, drawingName)
             End If
             If CheckBox3.Checked = True Then
-                strRet = swDoc.AddCustomInfo3("", "材料", coid, m)
+                strRet = swDoc.AddCustomInfo3("", "材料", fieldType, material)
             End If
             If CheckBox4.Checked = True Then
-                strRet = swDoc.AddCustomInfo3("", "设计", coid, Designer)
+                strRet = swDoc.AddCustomInfo3("", "设计", fieldType, Designer)
             End If
             If CheckBox5.Checked = True Then
-                strRet = swDoc.AddCustomInfo3("", "设计日期", coid, CType(DateTime.Now, DateTime).ToString("yyyy.MM.dd"))
+                strRet = swDoc.AddCustomInfo3("", "设计日期", fieldType, CType(DateTime.Now, DateTime).ToString("yyyy.MM.dd"))
             End If
 
-            swDoc.SaveAs2(aa, 0, False, False)
+            swDoc.SaveAs2(filePath, 0, False, False)
 
-            swApp.CloseDoc(aa)
+            swApp.CloseDoc(filePath)
             v = v + 1
             ProgressBar1.Value = v
 
@@ -177,7 +177,7 @@ Public Class BatchChAr
 
     End Sub
 
-    Private Sub BatchToPdf_Load(sender As System.Object, e As System.EventArgs) Handles MyBase.Load
+    Private Sub BatchChAr_Load(sender As System.Object, e As System.EventArgs) Handles MyBase.Load
 
 
         ' A missing key or value is ignored and leaves the path box empty.
