@@ -57,8 +57,6 @@ Public Class BatchChAr
             Dim swDoc As ModelDoc2
             swDoc = swApp.OpenDoc6(filePath, If(LCase(Microsoft.VisualBasic.Right(filePath, 7)) = ".sldasm", 2, 1), 1, "", 0, 0)
             swDoc = swApp.ActiveDoc
-            Dim swSelMgr As Object
-            swSelMgr = swDoc.SelectionManager
 
             swApp.ActiveDoc.ActiveView.FrameState = 1
 
@@ -76,8 +74,7 @@ Public Class BatchChAr
             ' The first word of the title becomes the drawing number and the second the name; a
             ' title with no space has no name.
             drawingName = If(nameList.Length > 1, nameList(1), "")  '图名
-            Dim numberList As String() = Split(titlename, " ")
-            Dim number As String = numberList(0)  '图号
+            Dim number As String = nameList(0)  '图号
             Dim extension As String
             extension = LCase(Microsoft.VisualBasic.Right(pathName, 7))
             ' Assemblies are detected by path extension and get a single space as material.
@@ -110,27 +107,26 @@ Public Class BatchChAr
             If fieldType = 0 Then fieldType = 30
             Dim brand As String
             brand = swDoc.CustomInfo2("", "品牌")
-            Dim strRet As String
             Try
                 ' Each chosen property is deleted first, so the add below writes a fresh value;
                 ' 图号 only where it is written again below.
                 ' Errors from the deletes are ignored.
                 If CheckBox1.Checked = True And (brand = "" Or Microsoft.VisualBasic.Left(brand, 1) = " ") Then
-                    strRet = swDoc.DeleteCustomInfo2("", "图号")
+                    swDoc.DeleteCustomInfo2("", "图号")
                 End If
                 If CheckBox2.Checked = True Then
-                    strRet = swDoc.DeleteCustomInfo2("", "名称")
+                    swDoc.DeleteCustomInfo2("", "名称")
                 End If
 
                 If CheckBox3.Checked = True Then
-                    strRet = swDoc.DeleteCustomInfo2("", "材料")
+                    swDoc.DeleteCustomInfo2("", "材料")
                 End If
                 If CheckBox4.Checked = True Then
-                    strRet = swDoc.DeleteCustomInfo2("", "设计")
+                    swDoc.DeleteCustomInfo2("", "设计")
                 End If
 
                 If CheckBox5.Checked = True Then
-                    strRet = swDoc.DeleteCustomInfo2("", "设计日期")
+                    swDoc.DeleteCustomInfo2("", "设计日期")
                 End If
             Catch ex As Exception
 
@@ -140,21 +136,21 @@ Public Class BatchChAr
                 ' The drawing number is written only when 品牌 is empty or starts with a space;
                 ' otherwise the existing one stays.
                 If brand = "" Or Microsoft.VisualBasic.Left(brand, 1) = " " Then
-                    strRet = swDoc.AddCustomInfo3("", "图号", fieldType, number)
+                    swDoc.AddCustomInfo3("", "图号", fieldType, number)
                 End If
             End If
 
             If CheckBox2.Checked = True Then
-                strRet = swDoc.AddCustomInfo3("", "名称", fieldType, drawingName)
+                swDoc.AddCustomInfo3("", "名称", fieldType, drawingName)
             End If
             If CheckBox3.Checked = True Then
-                strRet = swDoc.AddCustomInfo3("", "材料", fieldType, material)
+                swDoc.AddCustomInfo3("", "材料", fieldType, material)
             End If
             If CheckBox4.Checked = True Then
-                strRet = swDoc.AddCustomInfo3("", "设计", fieldType, Designer)
+                swDoc.AddCustomInfo3("", "设计", fieldType, Designer)
             End If
             If CheckBox5.Checked = True Then
-                strRet = swDoc.AddCustomInfo3("", "设计日期", fieldType, CType(DateTime.Now, DateTime).ToString("yyyy.MM.dd"))
+                swDoc.AddCustomInfo3("", "设计日期", fieldType, DateTime.Now.ToString("yyyy.MM.dd"))
             End If
 
             swDoc.SaveAs2(filePath, 0, False, False)

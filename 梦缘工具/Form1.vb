@@ -12,7 +12,7 @@ Public Class Form1
         PrintLine(1, "")
         ' cd does not switch drives, so the drive prefix, e.g. "D:" from "D:\Tools", is written as
         ' its own line.
-        PrintLine(1, Strings.Left(path, "2"))
+        PrintLine(1, Strings.Left(path, 2))
         PrintLine(1, "")
         ' /codebase records the DLL's path in this folder, so the library must be registered again
         ' after the folder moves.
@@ -31,7 +31,7 @@ Public Class Form1
         FileOpen(1, path & "\temp.bat", OpenMode.Output, OpenAccess.Default, OpenShare.Default)
         PrintLine(1, "cd " & Chr(34) & path & Chr(34))
         PrintLine(1, "")
-        PrintLine(1, Strings.Left(path, "2"))
+        PrintLine(1, Strings.Left(path, 2))
         PrintLine(1, "")
         ' Same script as registration, but /U unregisters.
         PrintLine(1, Chr(34) & "C:\Windows\Microsoft.NET\Framework64\v4.0.30319\regasm.exe" & Chr(34) & " " & Chr(34) & "DalteDex.dll" & Chr(34) & " /U")

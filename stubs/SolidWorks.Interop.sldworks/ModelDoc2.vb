@@ -7,7 +7,6 @@ Public Class ModelDoc2
     Private ReadOnly material As String
     Private ReadOnly properties As New Dictionary(Of String, String)
 
-    Public ReadOnly Property SelectionManager As New Object
     Public ReadOnly Property ActiveView As New ModelView
 
     Friend Sub New(path As String)
